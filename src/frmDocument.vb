@@ -1,0 +1,2 @@
+Public Class frmDocument
+End Class
