@@ -52,6 +52,26 @@ Public Class WindowJobsTests
     End Sub
 
     <Fact>
+    Sub HelpHandsHelpHtmToXdgOpen()
+        UI.Run(Sub()
+                   Dim main As frmMain = NewMain()
+                   Dim opened As String = IO.Path.GetTempFileName()
+                   Dim browser As String = opened & ".sh"
+                   IO.File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & vbLf)
+                   Shell("chmod +x " & browser, AppWinStyle.Hide, True)
+                   Environment.SetEnvironmentVariable("BROWSER", browser)
+                   Environment.CurrentDirectory = IO.Path.GetDirectoryName(New Uri(GetType(frmMain).Assembly.CodeBase).LocalPath)
+                   main.mnuHelpContents.PerformClick()
+                   For i As Integer = 1 To 50
+                       If IO.File.ReadAllText(opened) <> "" Then Exit For
+                       Wait(200)
+                   Next
+                   Assert.EndsWith("help.htm", IO.File.ReadAllText(opened).Trim())
+                   Assert.True(IO.File.Exists("help.htm"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub VersionShowsTheNameAndVersion()
         UI.Run(Sub()
                    Dim main As frmMain = NewMain()
