@@ -94,9 +94,10 @@ Public Class frmMain
                     FileClose(num)
 
                     On Error GoTo ERR_ACC
+                    Dim scoreSQL As String = KekkaSQL2()
                     If DbCn.State = ADODB.ObjectStateEnum.adStateOpen Then DbCn.Close()
                     DbCn.Open("PROVIDER=Microsoft.Ace.OLEDB.12.0;Data Source=" & System.IO.Path.GetDirectoryName(ToolStripStatusLabel1.Text) & "\" & "zenSQLscore.accdb" & ";Jet OLEDB:Database Password=<DB_PASSWORD>;")
-                    DbCn.Execute(KekkaSQL2)
+                    DbCn.Execute(scoreSQL)
                     DbCn.Close()
 
                     If CSaiten = True Then
@@ -471,6 +472,7 @@ ERR_ACC:
     End Sub
 
     Public Function KekkaSQL2() As String    '採点SQLの作成2
+        Dim Kekkaprint As String
         Kekkaprint = "insert into score(Num,test_date,test_name,Q1,Q2,Q3,Q4,Q5,Q6,Q7,Q8,Q9,Q10,A1,A2,A3,A4,A5,A6,A7,A8,A9,A10) values("
         Kekkaprint = Kekkaprint & "'" & Replace(KenteiName, "'", "''") & "','" & DateString & " " & TimeString & "','" & Replace(Path.GetFileName(MonFile), "'", "''") & "',"
         For i As Integer = 1 To 10

@@ -39,7 +39,7 @@ Friend Module UI
     End Sub
 
     ' Runs action; each dialog it opens takes the next reply: a file dialog a file name (String),
-    ' a message box the button of that result (DialogResult), any other form an Action(Of Form).
+    ' a message box its result (DialogResult), any other form an Action(Of Form).
     ' A dialog with no reply left is closed. Returns the texts of the message boxes seen.
     Function Answer(ByVal action As Action, ByVal ParamArray replies() As Object) As List(Of String)
         Dim messages As New List(Of String)
@@ -54,16 +54,21 @@ Friend Module UI
                     Dim reply As Object = If(left.Count > 0, left.Dequeue(), Nothing)
                     If f.GetType().Name = "MessageBoxForm" Then
                         messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                        Dim button As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) reply IsNot Nothing AndAlso b.DialogResult = CType(reply, DialogResult))
-                        If button Is Nothing Then f.Close() Else button.PerformClick()
-                    ElseIf TypeOf reply Is String Then
-                        f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = CStr(reply)
-                        CType(f.AcceptButton, Button).PerformClick()
-                    ElseIf TypeOf reply Is Action(Of Form) Then
-                        CType(reply, Action(Of Form))(f)
-                    Else
-                        f.Close()
                     End If
+                    ' Acted on after the tick, so that a dialog opened by the reply gets its own.
+                    f.BeginInvoke(New MethodInvoker(
+                        Sub()
+                            If f.GetType().Name = "MessageBoxForm" Then
+                                If reply Is Nothing Then f.Close() Else f.DialogResult = CType(reply, DialogResult)
+                            ElseIf TypeOf reply Is String Then
+                                f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = CStr(reply)
+                                CType(f.AcceptButton, Button).PerformClick()
+                            ElseIf TypeOf reply Is Action(Of Form) Then
+                                CType(reply, Action(Of Form))(f)
+                            Else
+                                f.Close()
+                            End If
+                        End Sub))
                     Exit For
                 Next
             End Sub

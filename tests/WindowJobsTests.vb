@@ -9,7 +9,7 @@ Public Class WindowJobsTests
                    Wait(5000)
                    Assert.False(splash.Visible)
                    Assert.True(fMainForm.Visible)
-                   Assert.False(fMainForm.mnuMondaiEdit.Visible)
+                   Assert.False(fMainForm.mnuMondaiEdit.Available)
                End Sub)
     End Sub
 
