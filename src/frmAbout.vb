@@ -1,6 +1,6 @@
 Public Class frmAbout
     Private Sub frmAbout_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        LbVersion.Text = "Version " & My.Application.Info.Version.ToString(3)
+        LbVersion.Text = "Version " & GetType(frmAbout).Assembly.GetName().Version.ToString(3)
     End Sub
 
     Private Sub CmdOK_Click(sender As Object, e As EventArgs) Handles CmdOK.Click
