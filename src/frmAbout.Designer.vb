@@ -42,7 +42,7 @@ Partial Class frmAbout
         '
         'CmdOK
         '
-        Me.CmdOK.Location = New System.Drawing.Point(280, 90)
+        Me.CmdOK.Location = New System.Drawing.Point(380, 90)
         Me.CmdOK.Name = "CmdOK"
         Me.CmdOK.Size = New System.Drawing.Size(75, 25)
         Me.CmdOK.TabIndex = 2
@@ -54,7 +54,7 @@ Partial Class frmAbout
         Me.AcceptButton = Me.CmdOK
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(370, 130)
+        Me.ClientSize = New System.Drawing.Size(470, 130)
         Me.Controls.Add(Me.CmdOK)
         Me.Controls.Add(Me.LbVersion)
         Me.Controls.Add(Me.LbName)
