@@ -13,7 +13,7 @@ Public Class frmSaiten
     Private Sub CmdPass_Click()
         If StrComp(KPass, tbPass.Text) = 0 Then
             CSaiten = False
-            Me.Hide()
+            Me.Close()
             frmDocument.Show()
             frmDocument.rtfText.Text = Kekkaprint
         Else
@@ -22,7 +22,7 @@ Public Class frmSaiten
 
     End Sub
 
-    Private Sub Form_Load()
+    Private Sub Form_Load() Handles MyBase.Load
         CSaiten = True
     End Sub
 

@@ -91,6 +91,24 @@ Public Class ExerciseJobsTests
                    cn.Close()
                    Assert.Contains("問題1 ×不正解", Application.OpenForms.OfType(Of frmDocument).Single(Function(d) d.MdiParent Is Nothing).rtfText.Text)
                    Assert.Equal("", main.ToolStripStatusLabel2.Text)
+                   ' Mono's ShowDialog disables the open windows until the dialog is closed.
+                   Dim xplat As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
+                   Assert.True(CBool(xplat.GetMethod("IsEnabled", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {main.Handle})))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub ClosingThePasswordDialogSavesTheMarksUnseen()
+        UI.Run(Sub()
+                   Dim main As frmMain = OpenDatabase()
+                   Dim ze3 As String = MakeSet(main, "pw")
+                   Answer(Sub() main.mnuEnsyu.PerformClick(), ze3, DialogResult.OK)
+                   main.TbNo.Text = "S03"
+                   Register(main, "select name from t where id = 2")
+                   Dim messages = Answer(Sub() main.CmdSyuryo.PerformClick(), DialogResult.Yes,
+                                         New Action(Of Form)(Sub(saiten) saiten.Close()), DialogResult.OK)
+                   Assert.Equal("カレントディレクトリに保存します", messages.Last())
+                   Assert.DoesNotContain(Application.OpenForms.OfType(Of frmDocument), Function(d) d.rtfText.Text.Contains("受検番号S03"))
                End Sub)
     End Sub
 
