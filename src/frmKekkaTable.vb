@@ -12,7 +12,7 @@ Public Class frmKekkaTable
     Public strsql As String
     Public dsource As String
 
-    Private Sub Form_Load()
+    Private Sub Form_Load() Handles MyBase.Load
         On Error Resume Next
         Dim cnn As Connection
         cnn = New ADODB.Connection
@@ -28,7 +28,7 @@ Public Class frmKekkaTable
             MsgBox("エラー番号=" & Err.Number & Chr(13) & Err.Description, MsgBoxStyle.Exclamation)
         End If
     End Sub
-    Private Sub Form_Resize()
+    Private Sub Form_Resize() Handles MyBase.Resize
         On Error Resume Next
         ' コントロールサイズの再調整
         Me.grdDataGrid.Height = Me.Height - 30
