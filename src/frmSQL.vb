@@ -163,7 +163,7 @@ Public Class frmSQL
 
 
         If InStr(sMon, Chr(64), CompareMethod.Binary) <> 0 Then '64はASCIIコードで@を表す
-            TbMondai.Text = Replace(sMon, Chr(64), "a")
+            TbMondai.Text = Replace(TbMondai.Text, Chr(64), "a")
             MsgBox("@をaに変更しました", 0)
         End If
 
