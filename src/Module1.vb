@@ -228,6 +228,7 @@ L0:
         If rcn.State = 1 Then rcn.Close()
         If Err.Number <> 0 Then
             MsgBox("エラー番号=" & Err.Number & vbCr & Err.Description, vbExclamation)
+            DbCon(sFile)       '再度データベースオープン
         Else
             Exit Sub
         End If
@@ -328,6 +329,7 @@ L0:
         rs = DbCn.Execute(strSQL)
 
         On Error GoTo 0
+        If rs.State = ADODB.ObjectStateEnum.adStateClosed Then Return strSQL '行を返さない文（更新など）は文そのものが結果
 
         dbs = ""
         For i = 0 To rs.Fields.Count - 1
@@ -390,8 +392,10 @@ L0:
 
         If StrComp(Touan, MKaitou, vbBinaryCompare) = 0 Then Return True        '答えと照合（表示内容）
         If StrComp(TouanK, MKaitouK, vbBinaryCompare) = 0 Then Return True        '答えと照合（SQL内容）
-        If StrComp(Touan, KekkaSQL(sFile, MKaitouK), vbBinaryCompare) = 0 Then Return True        '答えと照合（表示結果）
-        If StrComp(KekkaSQL(sFile, TouanK), KekkaSQL(sFile, MKaitouK), vbBinaryCompare) = 0 Then Return True        '答えと照合（表示結果）
+        Dim MKekka As String = KekkaSQL(sFile, MKaitouK)
+        If MKekka = "error" Then Return False        '解答例が実行できないときは照合しない
+        If StrComp(Touan, MKekka, vbBinaryCompare) = 0 Then Return True        '答えと照合（表示結果）
+        If StrComp(KekkaSQL(sFile, TouanK), MKekka, vbBinaryCompare) = 0 Then Return True        '答えと照合（表示結果）
 
         Return False
 

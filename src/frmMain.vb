@@ -100,13 +100,14 @@ Public Class frmMain
                     DbCn.Execute(scoreSQL)
                     DbCn.Close()
 
+ERR_ACC:
+                    If Err.Number <> 0 Then MsgBox("エラー番号=" & Err.Number & vbCr & Err.Description, vbExclamation)
                     If CSaiten = True Then
                     Else
                         frmDocument.Show()
                         frmDocument.rtfText.Text = Kekkaprint
                     End If
 
-ERR_ACC:
                 End If
                 mnuEnsyu.Checked = False
                 mnuMode()
@@ -248,7 +249,7 @@ ERR_ACC:
             ToolStripStatusLabel2.Text = ""
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 

@@ -102,6 +102,7 @@ Public Class ExerciseJobsTests
         UI.Run(Sub()
                    Dim main As frmMain = OpenDatabase()
                    Dim ze3 As String = MakeSet(main, "pw")
+                   File.Copy("zenSQLscore.accdb", Path.Combine(Path.GetDirectoryName(ze3), "zenSQLscore.accdb"))
                    Answer(Sub() main.mnuEnsyu.PerformClick(), ze3, DialogResult.OK)
                    main.TbNo.Text = "S03"
                    Register(main, "select name from t where id = 2")
@@ -127,7 +128,9 @@ Public Class ExerciseJobsTests
                                                                  CType(saiten, frmSaiten).cmdFD.PerformClick()
                                                              End Sub), DialogResult.OK, DialogResult.OK)
                    Assert.Equal({"終了して採点しますか（『いいえ』を選ぶと採点せずに演習モードを終了します。『キャンセル』を選ぶと、演習に戻ります。）",
-                                 "パスワードが違います", "カレントディレクトリに保存します"}, messages)
+                                 "パスワードが違います", "カレントディレクトリに保存します"}, messages.Take(3))
+                   ' No score database lies beside the exercise's database: that is reported.
+                   Assert.StartsWith("エラー番号=53", messages(3))
                    Assert.Contains("S02", File.ReadAllText(Directory.GetFiles(Path.GetDirectoryName(ze3), "*採点.csv").Single()))
                End Sub)
     End Sub
@@ -146,6 +149,9 @@ Public Class ExerciseJobsTests
                    main.TbSQL.Text = "select name from t where id = 1"
                    main.CmdSQLExe.PerformClick()
                    Answer(Sub() main.CmdTouroku.PerformClick(), DialogResult.OK)
+                   ' Cancelling the file dialog keeps the edit going.
+                   Answer(Sub() main.CmdSyuryo.PerformClick(), DialogResult.Yes)
+                   Assert.Equal("問題編集モード", main.ToolStripStatusLabel2.Text)
                    Answer(Sub() main.CmdSyuryo.PerformClick(), DialogResult.Yes, ze3, DialogResult.Yes)
                    Dim saved() As String = Fukugou(ze3, &HAAAA).Split("@"c)
                    Assert.Equal({"name,CRLFa,CRLF", "select name from t where id = 1", "id 1 の name", ">2", "t の行数"},
@@ -154,12 +160,13 @@ Public Class ExerciseJobsTests
     End Sub
 
     <Fact>
-    Sub MarkingRefusesAnEmptyAnswerAndASelectWithOtherRows()
+    Sub MarkingRefusesAnEmptyAnswerASelectWithOtherRowsAndAnotherUpdate()
         UI.Run(Sub()
                    Dim main As frmMain = OpenDatabase()
                    Dim db As String = main.ToolStripStatusLabel1.Text
                    Assert.False(Hantei("", "", "name,CRLFb,CRLF", "select name from t where id = 2", db))
                    Assert.False(Hantei("name,CRLFa,CRLF", "select name from t where id = 1", "name,CRLFb,CRLF", "select name from t where id = 2", db))
+                   Assert.False(Hantei("update t set name = 'c'", "update t set name = 'c'", "update t set name = 'd'", "update t set name = 'd'", db))
                End Sub)
     End Sub
 
