@@ -118,6 +118,7 @@ Public Class ExerciseJobsTests
         UI.Run(Sub()
                    Dim main As frmMain = OpenDatabase()
                    Dim ze3 As String = MakeSet(main, "pw")
+                   File.Copy("zenSQLscore.accdb", Path.Combine(Path.GetDirectoryName(ze3), "zenSQLscore.accdb"))
                    Answer(Sub() main.mnuEnsyu.PerformClick(), ze3, DialogResult.OK)
                    main.TbNo.Text = "S02"
                    Register(main, "select name from t where id = 2")
@@ -128,9 +129,7 @@ Public Class ExerciseJobsTests
                                                                  CType(saiten, frmSaiten).cmdFD.PerformClick()
                                                              End Sub), DialogResult.OK, DialogResult.OK)
                    Assert.Equal({"終了して採点しますか（『いいえ』を選ぶと採点せずに演習モードを終了します。『キャンセル』を選ぶと、演習に戻ります。）",
-                                 "パスワードが違います", "カレントディレクトリに保存します"}, messages.Take(3))
-                   ' No score database lies beside the exercise's database: that is reported.
-                   Assert.StartsWith("エラー番号=53", messages(3))
+                                 "パスワードが違います", "カレントディレクトリに保存します"}, messages)
                    Assert.Contains("S02", File.ReadAllText(Directory.GetFiles(Path.GetDirectoryName(ze3), "*採点.csv").Single()))
                End Sub)
     End Sub
