@@ -24,7 +24,7 @@ Partial Class frmMain
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.tbToolBar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuFileNew = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuFileOpen = New System.Windows.Forms.ToolStripMenuItem()
@@ -96,20 +96,20 @@ Partial Class frmMain
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbToolBar, Me.mnuEdit, Me.mnuView, Me.mnuData, Me.mnuWindow, Me.mnuHelp})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuEdit, Me.mnuView, Me.mnuData, Me.mnuWindow, Me.mnuHelp})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(747, 24)
         Me.MenuStrip1.TabIndex = 1
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'tbToolBar
+        'mnuFile
         '
-        Me.tbToolBar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFileNew, Me.ToolStripSeparator4, Me.mnuFileOpen, Me.mnuFileClose, Me.ToolStripSeparator5, Me.印刷PToolStripMenuItem, Me.ToolStripSeparator6, Me.終了QToolStripMenuItem})
-        Me.tbToolBar.Name = "tbToolBar"
-        Me.tbToolBar.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
-        Me.tbToolBar.Size = New System.Drawing.Size(67, 20)
-        Me.tbToolBar.Text = "ファイル(&F)"
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFileNew, Me.ToolStripSeparator4, Me.mnuFileOpen, Me.mnuFileClose, Me.ToolStripSeparator5, Me.印刷PToolStripMenuItem, Me.ToolStripSeparator6, Me.終了QToolStripMenuItem})
+        Me.mnuFile.Name = "mnuFile"
+        Me.mnuFile.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.mnuFile.Size = New System.Drawing.Size(67, 20)
+        Me.mnuFile.Text = "ファイル(&F)"
         '
         'mnuFileNew
         '
@@ -660,7 +660,7 @@ Partial Class frmMain
     End Sub
 
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents tbToolBar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuFileNew As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuFileOpen As System.Windows.Forms.ToolStripMenuItem

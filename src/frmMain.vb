@@ -324,7 +324,7 @@ ERR_ACC:
     Private Sub mnuViewToolbar_Click()
         mnuViewToolbar.Checked = Not mnuViewToolbar.Checked '状態を反転させる
         'ツールバーの表示を変える
-        tbToolBar.Visible = mnuViewToolbar.Checked
+        ToolStrip1.Visible = mnuViewToolbar.Checked
     End Sub
 
     Private Sub mnuEditPaste_Click()
