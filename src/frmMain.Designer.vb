@@ -51,7 +51,7 @@ Partial Class frmMain
         Me.mnuWindow = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuWindowCascade = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuWindowTileVertical = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuWindowHorizonTile_Click = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuWindowTileHorizontal = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpContents = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpAbout = New System.Windows.Forms.ToolStripMenuItem()
@@ -271,7 +271,7 @@ Partial Class frmMain
         '
         'mnuWindow
         '
-        Me.mnuWindow.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuWindowCascade, Me.mnuWindowTileVertical, Me.mnuWindowHorizonTile_Click})
+        Me.mnuWindow.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuWindowCascade, Me.mnuWindowTileVertical, Me.mnuWindowTileHorizontal})
         Me.mnuWindow.Name = "mnuWindow"
         Me.mnuWindow.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.W), System.Windows.Forms.Keys)
         Me.mnuWindow.Size = New System.Drawing.Size(82, 20)
@@ -289,11 +289,11 @@ Partial Class frmMain
         Me.mnuWindowTileVertical.Size = New System.Drawing.Size(186, 22)
         Me.mnuWindowTileVertical.Text = "左右に並べて表示（&V)"
         '
-        'mnuWindowHorizonTile_Click
+        'mnuWindowTileHorizontal
         '
-        Me.mnuWindowHorizonTile_Click.Name = "mnuWindowHorizonTile_Click"
-        Me.mnuWindowHorizonTile_Click.Size = New System.Drawing.Size(186, 22)
-        Me.mnuWindowHorizonTile_Click.Text = "上下にならべて表示(&H)"
+        Me.mnuWindowTileHorizontal.Name = "mnuWindowTileHorizontal"
+        Me.mnuWindowTileHorizontal.Size = New System.Drawing.Size(186, 22)
+        Me.mnuWindowTileHorizontal.Text = "上下にならべて表示(&H)"
         '
         'mnuHelp
         '
@@ -721,6 +721,6 @@ Partial Class frmMain
     Friend WithEvents mnuTable As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuViewStatusBar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuViewToolbar As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuWindowHorizonTile_Click As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindowTileHorizontal As System.Windows.Forms.ToolStripMenuItem
 
 End Class

@@ -565,7 +565,7 @@ ERR_ACC:
         LayoutMdi(System.Windows.Forms.MdiLayout.TileVertical)
     End Sub
 
-    Private Sub mnuWindowHorizonTile_Click_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWindowHorizonTile_Click.Click
+    Private Sub mnuWindowTileHorizontal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWindowTileHorizontal.Click
         LayoutMdi(System.Windows.Forms.MdiLayout.TileHorizontal)
     End Sub
 

@@ -42,7 +42,7 @@ Public Class WindowJobsTests
                    main.mnuWindowTileVertical.PerformClick()
                    Assert.Equal(a.Top, b.Top)
                    Assert.NotEqual(a.Left, b.Left)
-                   main.mnuWindowHorizonTile_Click.PerformClick()
+                   main.mnuWindowTileHorizontal.PerformClick()
                    Assert.Equal(a.Left, b.Left)
                    Assert.NotEqual(a.Top, b.Top)
                    main.mnuWindowCascade.PerformClick()
