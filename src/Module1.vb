@@ -198,7 +198,6 @@ L0:
 
         Dim rcn As New ADODB.Connection
         Dim rcm As ADODB.Command
-        Dim maxWindow As New ADODB.Command
         Dim j As Integer
 
         '業務用mdbファイルを開き直す
@@ -210,7 +209,6 @@ L0:
         rcn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & dsource
         rcn.Open()
 
-        maxWindow.ActiveConnection = rcn
         rcm = New ADODB.Command
         rcm.ActiveConnection = rcn
         rcm.CommandText = strSQL
@@ -219,7 +217,6 @@ L0:
         rcn.Close()
         rcm = Nothing
         rcn = Nothing
-        maxWindow = Nothing
 
         DbCon(sFile)       '再度データベースオープン
 
@@ -304,20 +301,11 @@ L0:
     '=========================================
     Public Function KekkaSQL(ByVal dsource As String, ByVal strSQL As String) As String
         '暗号化されたテーブル結果の生成
-        Dim cn As ADODB.Connection
         Dim rs As ADODB.Recordset
         Dim dbs As String
         Dim i As Integer
 
         If Trim(strSQL) = "" Then Return ""
-
-        cn = New ADODB.Connection
-
-        dbs = "Microsoft.ACE.OLEDB.12.0"
-        dbs = MDB_ACCESS
-        If System.IntPtr.Size = 8 Then
-            dbs = MDB_ACCESS
-        End If
 
         If DbCn.State = 1 Then DbCn.Close()
         DbCn.CursorLocation = ADODB.CursorLocationEnum.adUseClient

@@ -83,7 +83,6 @@ Public Class frmMain
                     frmSaiten.ShowDialog(Me)
                     fNum = FreeFile()
                     Dim fname As String = MonFile.Substring(0, Len(MonFile) - 3) & KenteiName & Replace(DateString, "-", "") & Replace(TimeString, ":", "") & "採点.txt"
-                    Dim fname2 As String = MonFile.Substring(0, Len(MonFile) - 3) & KenteiName & "_" & Replace(DateString, "-", "") & Replace(TimeString, ":", "") & "採点2.tze3"
                     Dim v3score As String = MonFile.Substring(0, Len(MonFile) - 3) & Replace(DateString, "-", "") & "採点.csv"
                     FileOpen(fNum, fname, OpenMode.Binary)
                     FilePut(fNum, Kekkaprint)
@@ -836,7 +835,7 @@ ERR_ACC:
     End Sub
 
     Private Sub mnuHelpContents_Click(sender As Object, e As EventArgs) Handles mnuHelpContents.Click
-        Dim oShellOpen = System.Diagnostics.Process.Start("help.htm")
+        System.Diagnostics.Process.Start("help.htm")
     End Sub
 
     Private Sub mnuHelpAbout_Click(sender As Object, e As EventArgs) Handles mnuHelpAbout.Click

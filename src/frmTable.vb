@@ -21,17 +21,6 @@ Public Class frmTable
     Private Sub FrmTable_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DbCn = New ADODB.Connection
 
-        Dim provider As String
-        provider = "Microsoft.Jet.OLEDB.4.0"
-
-        '.NET本体での実行の場合
-        provider = "Microsoft.Jet.OLEDB.4.0"
-
-        If IntPtr.Size = 8 Then
-            '.NETForm64bit環境を想定
-            provider = "Microsoft.Jet.OLEDB.4.0"
-        End If
-
         'DBとのコネクションをオープン
         DbCn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         DbCn.Open("PROVIDER=Microsoft.Ace.OLEDB.12.0;" & "Data Source=" & dsource)
