@@ -472,20 +472,20 @@ ERR_ACC:
     End Sub
 
     Public Function KekkaSQL2() As String    '採点SQLの作成2
-        Dim Kekkaprint As String
-        Kekkaprint = "insert into score(Num,test_date,test_name,Q1,Q2,Q3,Q4,Q5,Q6,Q7,Q8,Q9,Q10,A1,A2,A3,A4,A5,A6,A7,A8,A9,A10) values("
-        Kekkaprint = Kekkaprint & "'" & Replace(KenteiName, "'", "''") & "','" & DateString & " " & TimeString & "','" & Replace(Path.GetFileName(MonFile), "'", "''") & "',"
+        Dim scoreSQL As String
+        scoreSQL = "insert into score(Num,test_date,test_name,Q1,Q2,Q3,Q4,Q5,Q6,Q7,Q8,Q9,Q10,A1,A2,A3,A4,A5,A6,A7,A8,A9,A10) values("
+        scoreSQL = scoreSQL & "'" & Replace(KenteiName, "'", "''") & "','" & DateString & " " & TimeString & "','" & Replace(Path.GetFileName(MonFile), "'", "''") & "',"
         For i As Integer = 1 To 10
             If Hantei(Kaitou(i), SQLAn(i), Kaitoua(i), SQLRei(i), ToolStripStatusLabel1.Text) Then
-                Kekkaprint = Kekkaprint & "1,"
+                scoreSQL = scoreSQL & "1,"
             Else
-                Kekkaprint = Kekkaprint & "0,"
+                scoreSQL = scoreSQL & "0,"
             End If
         Next i
         For i As Integer = 1 To 10
-            Kekkaprint = Kekkaprint & "'" & Replace(SQLAn(i), "'", "''") & "',"
+            scoreSQL = scoreSQL & "'" & Replace(SQLAn(i), "'", "''") & "',"
         Next i
-        KekkaSQL2 = Kekkaprint.Substring(0, Len(Kekkaprint) - 1) & ")"
+        KekkaSQL2 = scoreSQL.Substring(0, Len(scoreSQL) - 1) & ")"
     End Function
 
     Private Sub mnuFileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileOpen.Click
