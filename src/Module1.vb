@@ -70,7 +70,7 @@ Module Module1
 
 TryOpen:
         On Error GoTo L0
-        If DbCn.State = 1 Then DbCn.Close()
+        If DbCn.State = ADODB.ObjectStateEnum.adStateOpen Then DbCn.Close()
         DbCn.Open("PROVIDER=Microsoft.Ace.OLEDB.12.0;Data Source=" & dsource)
         On Error GoTo 0
 
@@ -222,7 +222,7 @@ L0:
 
         Exit Sub
 L0:
-        If rcn.State = 1 Then rcn.Close()
+        If rcn.State = ADODB.ObjectStateEnum.adStateOpen Then rcn.Close()
         If Err.Number <> 0 Then
             MsgBox("エラー番号=" & Err.Number & vbCr & Err.Description, vbExclamation)
             DbCon(sFile)       '再度データベースオープン
@@ -307,7 +307,7 @@ L0:
 
         If Trim(strSQL) = "" Then Return ""
 
-        If DbCn.State = 1 Then DbCn.Close()
+        If DbCn.State = ADODB.ObjectStateEnum.adStateOpen Then DbCn.Close()
         DbCn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         DbCn.Open("PROVIDER=Microsoft.Ace.OLEDB.12.0;Data Source=" & dsource)
 
@@ -338,7 +338,7 @@ L0:
 
         Exit Function
 L0:
-        If DbCn.State = 1 Then DbCn.Close()
+        If DbCn.State = ADODB.ObjectStateEnum.adStateOpen Then DbCn.Close()
         If Err.Number <> 0 Then
             MsgBox("入力したSQLが不正です" & vbCrLf & "エラー番号=" & Err.Number & vbCr & Err.Description, vbExclamation)
         End If

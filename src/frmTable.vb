@@ -48,7 +48,7 @@ Public Class frmTable
         Exit Sub
         ' エラー処理
 errorHandler:
-        If DbCn.State = 1 Then DbCn.Close()
+        If DbCn.State = ADODB.ObjectStateEnum.adStateOpen Then DbCn.Close()
         MsgBox("エラー番号=" & Err.Number & vbCr & Err.Description, MsgBoxStyle.Exclamation)
         Exit Sub
     End Sub
