@@ -25,7 +25,7 @@ Public Class frmKekkaTable
 
         mbDataChanged = False
         If Err.Number <> 0 Then
-            MsgBox("エラー番号=" & Err.Number & Chr(13) & Err.Description, MsgBoxStyle.Exclamation)
+            MsgBox("エラー番号=" & Err.Number & vbCr & Err.Description, MsgBoxStyle.Exclamation)
         End If
     End Sub
     Private Sub Form_Resize() Handles MyBase.Resize

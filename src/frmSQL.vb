@@ -158,13 +158,13 @@ Public Class frmSQL
         sMon = TbMondai.Text
         If InStr(sMon, Chr(34), CompareMethod.Binary) <> 0 Then '34はASCIIコードで"を表す
             TbMondai.Text = Replace(sMon, Chr(34), "'")
-            MsgBox("""を'に変更しました", 0)
+            MsgBox("""を'に変更しました", MsgBoxStyle.OkOnly)
         End If
 
 
         If InStr(sMon, Chr(64), CompareMethod.Binary) <> 0 Then '64はASCIIコードで@を表す
             TbMondai.Text = Replace(TbMondai.Text, Chr(64), "a")
-            MsgBox("@をaに変更しました", 0)
+            MsgBox("@をaに変更しました", MsgBoxStyle.OkOnly)
         End If
 
 
@@ -189,38 +189,38 @@ Public Class frmSQL
     Private Sub TbSQL_Change()
         If InStr(TbSQL.Text, Chr(34), CompareMethod.Binary) <> 0 Then '34はASCIIコードで"を表す
             TbSQL.Text = Replace(TbSQL.Text, Chr(34), "'")
-            MsgBox("""を'に変更しました", 0)
+            MsgBox("""を'に変更しました", MsgBoxStyle.OkOnly)
         End If
 
         ' A full-width ＞ must become ">" so the ">" case in CmdSQLExe_Click can match it.
         If InStr(TbSQL.Text, "＞", CompareMethod.Binary) <> 0 Then
             TbSQL.Text = Replace(TbSQL.Text, "＞", ">")
-            MsgBox("＞を>に変更しました", 0)
+            MsgBox("＞を>に変更しました", MsgBoxStyle.OkOnly)
         End If
 
         If InStr(TbSQL.Text, "　", CompareMethod.Binary) <> 0 Then
             TbSQL.Text = Replace(TbSQL.Text, "　", " ")
-            MsgBox("全角スペースを半角スペースに変更しました", 0)
+            MsgBox("全角スペースを半角スペースに変更しました", MsgBoxStyle.OkOnly)
         End If
 
         If InStr(TbSQL.Text, "，", CompareMethod.Binary) <> 0 Then
             TbSQL.Text = Replace(TbSQL.Text, "，", ",")
-            MsgBox("全角，を半角,に変更しました", 0)
+            MsgBox("全角，を半角,に変更しました", MsgBoxStyle.OkOnly)
         End If
 
         If InStr(TbSQL.Text, "．", CompareMethod.Binary) <> 0 Then
             TbSQL.Text = Replace(TbSQL.Text, "．", ".")
-            MsgBox("全角．を半角.に変更しました", 0)
+            MsgBox("全角．を半角.に変更しました", MsgBoxStyle.OkOnly)
         End If
 
         If InStr(TbSQL.Text, "；", CompareMethod.Binary) <> 0 Then
             TbSQL.Text = Replace(TbSQL.Text, "；", ";")
-            MsgBox("全角；を半角;に変更しました", 0)
+            MsgBox("全角；を半角;に変更しました", MsgBoxStyle.OkOnly)
         End If
 
         If InStr(TbSQL.Text, "＝", CompareMethod.Binary) <> 0 Then
             TbSQL.Text = Replace(TbSQL.Text, "＝", "=")
-            MsgBox("全角＝を半角=に変更しました", 0)
+            MsgBox("全角＝を半角=に変更しました", MsgBoxStyle.OkOnly)
         End If
 
     End Sub
@@ -233,7 +233,7 @@ Public Class frmSQL
     ''' from t" does not.
     ''' </summary>
     Private Sub TbSQL_KeyDown(KeyCode As Integer, Shift As Integer)
-        If KeyCode = 13 Then
+        If KeyCode = Keys.Return Then
             If Strings.Right(TbSQL.Text, 1) = ";" Then
                 Call CmdSQLExe_Click()
             End If
